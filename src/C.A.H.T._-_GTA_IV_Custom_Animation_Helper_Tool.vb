@@ -241,7 +241,7 @@ Public Class C_A_H_T
 
                 ' e.g. TextBox3 "C:\exp\anims" with first subfolder "clips" gives
                 ' "C:\exp\anims\clips".
-                Dim filesDir As String = System.IO.Path.GetDirectoryName(Me.TextBox3.Text) & "\" & exportedAnimDirPath & "\" & exportedAnimDir.ToString
+                Dim filesDir As String = System.IO.Path.GetDirectoryName(Me.TextBox3.Text) & "\" & exportedAnimDirPath & "\" & exportedAnimDir.Name
 
                 If System.IO.File.Exists(filesDir & "\" & System.IO.Path.GetFileName(TextBox1.Text)) = False Then
                     System.IO.File.Copy(Me.TextBox1.Text, filesDir & "\" & System.IO.Path.GetFileName(Me.TextBox1.Text), False)
@@ -285,7 +285,7 @@ Public Class C_A_H_T
             End If
 
             For Each curFile In FilesinFolder 'loops for every file
-                Me.oadFileLoc = Me.TextBox3.Text & "\" & curFile.ToString
+                Me.oadFileLoc = Me.TextBox3.Text & "\" & curFile.Name
                 Exit For
             Next
 
@@ -388,7 +388,9 @@ Public Class C_A_H_T
 
     Private Sub PictureBox1_MouseEnter(sender As Object, e As EventArgs) Handles PictureBox1.MouseEnter
         Me.Cursor = Cursors.Hand
-        ToolTip1.Show("Visit developer's site", PictureBox1)
+        ' Shown just below the pointer: under it, the tip takes the mouse from the banner, which
+        ' hides it again.
+        ToolTip1.Show("Visit developer's site", PictureBox1, PictureBox1.PointToClient(MousePosition) + New Drawing.Size(0, 20))
     End Sub
 
     Private Sub PictureBox1_MouseLeave(sender As Object, e As EventArgs) Handles PictureBox1.MouseLeave
