@@ -23,7 +23,7 @@ Public Module Helpers
     Private Function MakeOpener() As String
         Dim dir As String = NewFolder()
         File.WriteAllText(Path.Combine(dir, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & dir & "/opened.txt""" & vbLf)
-        System.Diagnostics.Process.Start("chmod", "+x """ & dir & "/xdg-open""").WaitForExit()
+        Run("chmod", "+x """ & dir & "/xdg-open""")
         Environment.SetEnvironmentVariable("PATH", dir & ":" & Environment.GetEnvironmentVariable("PATH"))
         Return Path.Combine(dir, "opened.txt")
     End Function
@@ -36,6 +36,14 @@ Public Module Helpers
             Threading.Thread.Sleep(100)
         Loop
         Return True
+    End Function
+
+    ''' <summary>Runs the program to its end and returns what it printed.</summary>
+    Public Function Run(program As String, arguments As String) As String
+        Dim info As New ProcessStartInfo(program, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using started As System.Diagnostics.Process = System.Diagnostics.Process.Start(info)
+            Return started.StandardOutput.ReadToEnd()
+        End Using
     End Function
 
     ''' <summary>A new, empty folder.</summary>

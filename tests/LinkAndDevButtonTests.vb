@@ -30,13 +30,6 @@ Public Class LinkAndDevButtonTests
         Loop
     End Sub
 
-    Private Function Run(program As String, arguments As String) As String
-        Dim info As New ProcessStartInfo(program, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        Using started As System.Diagnostics.Process = System.Diagnostics.Process.Start(info)
-            Return started.StandardOutput.ReadToEnd()
-        End Using
-    End Function
-
     <Fact>
     Public Sub DemoLinkOpensTheVideo()
         Raise(form.LinkLabel1, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(form.LinkLabel1.Links(0)))

@@ -6,7 +6,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub ChangelogOpensOnTheFirstStartOnly()
-        Dim home As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        Dim home As String = NewFolder()
         Dim first As String = StartProgram(home)
         Assert.Contains("xdg-open: " & Path.Combine(Path.GetTempPath(), "C.A.H.T. v1.1 changelog.txt"), first)
         Assert.Contains("v1.1 changelog", first)
@@ -30,10 +30,7 @@ Public Class StartTests
                                                        End SyncLock
                                                    End Sub
             program.BeginOutputReadLine()
-            Using search As System.Diagnostics.Process = System.Diagnostics.Process.Start("timeout", "60 xdotool search --sync --name ""^GTA IV C.A.H.T. 1.1 - """)
-                search.WaitForExit()
-                Assert.Equal(0, search.ExitCode)
-            End Using
+            Assert.NotEmpty(Run("timeout", "60 xdotool search --sync --name ""^GTA IV C.A.H.T. 1.1 - """).Trim)
             Threading.Thread.Sleep(5000)
             program.Kill()
             program.WaitForExit()
