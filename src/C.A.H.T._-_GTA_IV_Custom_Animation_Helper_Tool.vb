@@ -32,11 +32,13 @@ Public Class C_A_H_T
                 Me.TextBox2.Text = System.IO.Path.GetFileNameWithoutExtension(Me.TextBox1.Text)
                 Me.TextBox2.Enabled = True
                 Me.Button3.Enabled = True
+                Me.fileBackedUp = False
                 If fileBackedUp = False Then
                     Me.CheckBox1.Enabled = True
                 End If
             End If
             Me.TextBox4.Text = ""
+            Me.Button6.Enabled = False
             My.Settings.IniDir = IO.Path.GetDirectoryName(OpenFileDialog1.FileName)
         End If
     End Sub
@@ -92,7 +94,7 @@ Public Class C_A_H_T
                     End If
                     If System.IO.Directory.Exists(sv) Then
                         ' One backup per loaded file: the flag and the disabled check box hold
-                        ' until the form is reset.
+                        ' until another file is loaded or the form is reset.
                         If Me.fileBackedUp = False Then
                             If MsgBox("Would you like to give your backup a custom name?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                                 If Dialog1.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
@@ -198,7 +200,7 @@ Public Class C_A_H_T
                 Dim FolderinPath() As IO.DirectoryInfo = expFolder.GetDirectories
                 Dim curFolder As IO.DirectoryInfo
                 Dim FilesinFolder() As IO.FileInfo
-                Dim curFile As IO.FileInfo
+                Dim curFile As IO.FileInfo = Nothing
 
                 For Each curFolder In FolderinPath 'loops for every folder
                     FilesinFolder = curFolder.GetFiles
@@ -212,10 +214,12 @@ Public Class C_A_H_T
                             Else : Exit Sub
                             End If
                         End If
-                        Me.TextBox3.Text = Me.FolderBrowserDialog1.SelectedPath
-                        Me.Button4.Enabled = True
                     Next
                 Next
+                If curFile IsNot Nothing Then
+                    Me.TextBox3.Text = Me.FolderBrowserDialog1.SelectedPath
+                    Me.Button4.Enabled = True
+                End If
 
             Catch ex As Exception
                 MsgBox(ex.Message, Me.exclam)

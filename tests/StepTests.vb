@@ -180,6 +180,9 @@ Public Class StepTests
         Assert.Equal("Version 8 2" & vbCrLf & "{" & vbCrLf & vbTab & "crAnimation clips\walk.onim" & vbCrLf & vbTab & "crAnimation clips\myanim.onim" & vbCrLf & "}" & vbCrLf, form.TextBox4.Text)
         Assert.False(form.TextBox4.ReadOnly)
         Assert.True(form.Button6.Enabled)
+        ' Browsing again clears the text, so Save must not write it over the .oad.
+        Click(form.Button1, PickFile(Path.Combine(animDir, "myanim.onim")))
+        Assert.False(form.Button6.Enabled)
     End Sub
 
     <Fact>
