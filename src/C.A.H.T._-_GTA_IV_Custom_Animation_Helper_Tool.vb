@@ -33,9 +33,7 @@ Public Class C_A_H_T
                 Me.TextBox2.Enabled = True
                 Me.Button3.Enabled = True
                 Me.fileBackedUp = False
-                If fileBackedUp = False Then
-                    Me.CheckBox1.Enabled = True
-                End If
+                Me.CheckBox1.Enabled = True
             End If
             Me.TextBox4.Text = ""
             Me.Button6.Enabled = False
