@@ -21,7 +21,7 @@ Public Class C_A_H_T
     Dim prodVer As String = Application.ProductVersion.Remove(3, 4)
 #End Region
 
-#Region "Customers"
+#Region "Form Load and Browse for Animation"
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If Me.OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
