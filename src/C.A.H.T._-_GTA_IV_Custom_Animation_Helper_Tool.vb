@@ -84,7 +84,7 @@ Public Class C_A_H_T
                     Exit Sub
                 End If
                 If Me.CheckBox1.Checked Then
-                    sv = System.IO.Path.GetDirectoryName(Me.TextBox1.Text) & "\_Animation Backup_"
+                    sv = System.IO.Path.GetDirectoryName(Me.TextBox1.Text) & "\" & backUpFolder
                     If System.IO.Directory.Exists(sv) = False Then
                         System.IO.Directory.CreateDirectory(sv)
                         ' A freshly created backup root restarts the numbering used below.
