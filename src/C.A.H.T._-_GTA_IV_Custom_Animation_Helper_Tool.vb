@@ -248,8 +248,8 @@ Public Class C_A_H_T
                 If System.IO.File.Exists(filesDir & "\" & System.IO.Path.GetFileName(TextBox1.Text)) = False Then
                     System.IO.File.Copy(Me.TextBox1.Text, filesDir & "\" & System.IO.Path.GetFileName(Me.TextBox1.Text), False)
                 Else
-                    ' Adding 4 makes the box Yes/No. Answering No leaves Button5 disabled.
-                    If MsgBox("There is a file of the same name as """ & System.IO.Path.GetFileName(Me.TextBox1.Text) & """ in " & filesDir & vbCrLf & vbCrLf & "Would you like to overwrite it?", CInt(Me.exclam) + 4) = MsgBoxResult.Yes Then
+                    ' Answering No leaves Button5 disabled.
+                    If MsgBox("There is a file of the same name as """ & System.IO.Path.GetFileName(Me.TextBox1.Text) & """ in " & filesDir & vbCrLf & vbCrLf & "Would you like to overwrite it?", Me.exclam Or MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                         System.IO.File.Copy(Me.TextBox1.Text, filesDir & "\" & System.IO.Path.GetFileName(Me.TextBox1.Text), True)
                     Else : Exit Sub
                     End If
