@@ -314,7 +314,7 @@ Public Class C_A_H_T
                     ' name, e.g. "  crAnimation anims\walk.onim" becomes "  crAnimation
                     ' anims\myanim.onim". With no "\" in the line, IndexOf gives -1 and only the
                     ' file name is added.
-                    Dim tmp As String = String.Copy(line), ln As String = tmp.Substring(0, tmp.IndexOf("\") + 1) & System.IO.Path.GetFileName(Me.TextBox1.Text)
+                    Dim ln As String = line.Substring(0, line.IndexOf("\") + 1) & System.IO.Path.GetFileName(Me.TextBox1.Text)
                     oadFile.Add(ln)
                     oadFile.Add("}")
                     Exit For
