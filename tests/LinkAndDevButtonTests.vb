@@ -1,4 +1,4 @@
-''' <summary>Jobs 11 to 13: the banner, the demo video link and the hidden (Dev) buttons.</summary>
+''' <summary>The banner, the demo video link and the hidden (Dev) buttons.</summary>
 Public Class LinkAndDevButtonTests
     Implements IDisposable
 

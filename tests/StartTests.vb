@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 1 and 2: the built program started as the README starts it, each time with the same fresh
+''' The built program started as the README starts it, each time with the same fresh
 ''' HOME, so that it makes its own registry and settings there.
 ''' </summary>
 Public Class StartTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 3 to 10: each step of the window, on an animation "walk_custom.onim" in a folder of its
+''' Each step of the window, on an animation "walk_custom.onim" in a folder of its
 ''' own and an export folder that holds a subfolder "clips" of .onim files and an .oad.
 ''' </summary>
 Public Class StepTests
